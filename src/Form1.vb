@@ -19,6 +19,13 @@ Public Class Form1
     ''' 18, or 17 when zero cut adds a pass.
     ''' </summary>
     Public rr(17) As Double         '加工半径
+    Public rpm2 As String           '回転数
+    Public vf2 As Integer           '送り速度
+    Public nr As Integer            '加工回数
+    Public ae As Double             '切り込み量
+    Public aez As Double            '１回切り込み量
+    Public hzai As String           '材質
+    Public xpos, ipos, zpos As String   '出力座標
 
     ''' <summary>
     ''' Columns 0 to 22 of the matched CSV row; load_dat fills only these. The array keeps the
@@ -1905,7 +1912,7 @@ Public Class Form1
 
     '利用規約OPEN
     Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button_to_Terms_of_service.Click
-        Form3.Show()
+        Form2_Terms_of_service.Show()
     End Sub
 
     '深さ設定値の変更

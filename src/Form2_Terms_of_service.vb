@@ -1,0 +1,3 @@
+Public Class Form2_Terms_of_service
+
+End Class
