@@ -289,6 +289,7 @@ Public Class Form1
             W = "X0." & ipos
             rtxt_main.Text += W & vbCrLf
             W = "G00Z2.5"                                '2017.10.09 QR方向変更
+            rtxt_main.Text += W & vbCrLf
         Next
     End Sub
 

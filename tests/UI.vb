@@ -1,11 +1,13 @@
+Imports System.Globalization
 Imports System.IO
+Imports System.Text.RegularExpressions
 
 ' Windows Forms runs on one thread at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Drives Form1 as a user does, and answers the message boxes and the save dialog that a click
-''' opens.
+''' Drives Form1 as a user does, answers the message boxes and the save dialog that a click
+''' opens, and reads the NC program back.
 ''' </summary>
 Module UI
 
@@ -18,10 +20,11 @@ Module UI
     End Function
 
     ''' <summary>
-    ''' Clicks b. A window that the click opens is closed, or, given saveAs, answered as a save
-    ''' dialog with that file name. Returns the window's caption, or "" when none opened.
+    ''' Runs act, a user's click or choice. A window that it opens is closed, or, given saveAs,
+    ''' answered as a save dialog with that file name. Returns the window's caption, or "" when
+    ''' none opened.
     ''' </summary>
-    Function Click(b As Button, Optional saveAs As String = Nothing) As String
+    Function Answer(act As Action, Optional saveAs As String = Nothing) As String
         Dim caption As String = ""
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick,
@@ -43,7 +46,7 @@ Module UI
                 End Try
             End Sub
         t.Start()
-        b.PerformClick()
+        act()
         t.Stop()
         t.Dispose()
         Return caption
@@ -54,16 +57,16 @@ Module UI
     End Function
 
     ''' <summary>
-    ''' Picks a tool type and a thread size, checks depth, then picks material number m, as the
-    ''' window asks. Returns the caption of the box that Check Depth answers with.
+    ''' Picks a tool type and a thread size, enters the depth and clicks Check Depth, then picks
+    ''' material number m where the list shows. Returns the caption of Check Depth's answer.
     ''' </summary>
     Function Prepare(f As Form1, type As RadioButton, size As String, depth As String, Optional m As Integer = 0) As String
-        type.Checked = True
+        Answer(Sub() type.Checked = True)
         f.cmb_mneji.SelectedIndex = f.cmb_mneji.Items.IndexOf(size)
         f.txt_hukasa.Text = depth
-        Dim answer As String = Click(f.Button1)
+        Dim caption As String = Answer(AddressOf f.Button1.PerformClick)
         If f.cmb_hzai.Visible Then f.cmb_hzai.SelectedIndex = m
-        Return answer
+        Return caption
     End Function
 
     ''' <summary>Edits Number of times to cut, then clicks Input.</summary>
@@ -74,5 +77,30 @@ Module UI
 
     Function Lines(f As Form1) As String()
         Return f.rtxt_main.Text.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
+    ''' <summary>
+    ''' Follows the X, Y and Z words of a program from X0 Y0 Z0, absolute after G90 and added up
+    ''' after G91, and returns the position after each line.
+    ''' </summary>
+    Function Positions(program As String()) As List(Of Double())
+        Dim p(2) As Double
+        Dim inc As Boolean = False
+        Dim out As New List(Of Double())
+        For Each l In program
+            If Not l.StartsWith("(") Then
+                For Each m As Match In Regex.Matches(l, "([GXYZ])(-?[0-9.]+)")
+                    Dim v As Double = Double.Parse(m.Groups(2).Value, CultureInfo.InvariantCulture)
+                    Dim k As Integer = "XYZ".IndexOf(m.Groups(1).Value)
+                    If k >= 0 Then
+                        p(k) = If(inc, p(k) + v, v)
+                    ElseIf v = 90 OrElse v = 91 Then
+                        inc = (v = 91)
+                    End If
+                Next
+            End If
+            out.Add(CType(p.Clone(), Double()))
+        Next
+        Return out
     End Function
 End Module
