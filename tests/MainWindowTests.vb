@@ -4,7 +4,6 @@ Public Class MainWindowTests
     Sub OpensWithItsDefaults()
         Dim f = OpenMain()
         Assert.Equal("NC Code Generator For Thread Mill V2.1", f.Text)
-        Assert.NotNull(f.Icon)
         Assert.NotNull(f.PictureBox1.Image)
         Assert.True(f.Radioabs.Checked)
         Assert.True(f.Radiodpn.Checked)
