@@ -95,8 +95,8 @@ Public Class Form1
         '深さチェック済みの場合は、REC数値チェック
         Dim j As Integer
         ' hyouji fills both fields of each pair, and in doing so clears reculf through the
-        ' TextChanged handlers. When all five pairs still match, nothing was edited and Input is
-        ' not required.
+        ' TextChanged handlers. When all five pairs still match and the compensation is still the
+        ' loaded 0, nothing was edited and Input is not required.
         Dim flg As Integer = 0
         If txt_rpm1.Text = txt_rpm2.Text Then
             flg += 1
@@ -115,7 +115,7 @@ Public Class Form1
         End If
 
         '5箇所REC１チェック済みとしてとする
-        If flg = 5 Then
+        If flg = 5 AndAlso Double.Parse(txt_hrh.Text) = 0 Then
             reculf = True
         End If
         'REC数値が正しくない場合、インプットボタンを促す

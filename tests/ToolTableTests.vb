@@ -71,9 +71,12 @@ Public Class ToolTableTests
     End Sub
 
     <Fact>
-    Sub EditedSpeedNeedsInputBeforeCalculation()
+    Sub EditedSpeedOrCompensationNeedsInputBeforeCalculation()
         Dim f = OpenMain()
         Prepare(f, f.Radiotm, "M3", "-1", 2)
+        f.txt_hrh.Text = "0.1"
+        Assert.Equal("ERROR", Answer(AddressOf f.cmd_calcu.PerformClick))
+        f.txt_hrh.Text = "0"
         f.txt_rpm2.Text = "10000"
         Assert.Equal("ERROR", Answer(AddressOf f.cmd_calcu.PerformClick))
         Assert.Equal("", f.rtxt_main.Text)
