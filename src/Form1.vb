@@ -43,7 +43,7 @@ Public Class Form1
     Public dpthchk As Boolean       '深さチェックフラグTrue:深さチェック済み、FALSE:深さチェック未
     ''' <summary>
     ''' Cleared by edits to rpm2, vf2, kaisu2 and hrh, including the edits hyouji makes. Set by
-    ''' Input, or in cmd_calcu when all five pairs match.
+    ''' Input, or in cmd_calcu when all five pairs match and hrh is 0.
     ''' </summary>
     Public reculf As Boolean        'RECフラグ
 
