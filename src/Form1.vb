@@ -125,9 +125,9 @@ Public Class Form1
         End If
 
         rpm2 = txt_rpm2.Text                       '回転数
-        ' CInt rounds to a whole feed first; for example, "120.6" gives 121. F words are always
-        ' written as integers.
-        vf2 = Integer.Parse(CInt(txt_vf2.Text))    '送り速度
+        ' CInt rounds to a whole feed; for example, "120.6" gives 121. F words are always written
+        ' as integers.
+        vf2 = CInt(txt_vf2.Text)                   '送り速度
         ' This is the radius of the outermost pass: tool column 6 plus the helical R compensation.
         r0 = Double.Parse(dat(6)) + Double.Parse(txt_hrh.Text)  '初期ヘリカル半径
         nr = Integer.Parse(txt_kaisu2.Text)        '加工回数
