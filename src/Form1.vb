@@ -1077,8 +1077,7 @@ Public Class Form1
                     x0 = x1
                 End If
                 ' This is the absolute Z after j half turns, so each delta is -pitch/2.
-                Dim zz As Double = (hh - (pitch2 * 0.5 * j))
-                z1 = zz
+                z1 = hh - (pitch2 * 0.5 * j)
                 zx = z1 - z0
                 zpos = "Z" & Format(zx, "#0.0####")
                 W = xpos & zpos & ipos
