@@ -1635,28 +1635,28 @@ Public Class Form1
 
                 cul_fez(11)                     '送り速度/個
                 ' The copy makes the fz pair compare equal in cmd_calcu.
-                txt_fz2.Text = txt_fz.Text()    '同じ値をセット
+                txt_fz2.Text = txt_fz.Text      '同じ値をセット
             Case 1
                 txt_rpm1.Text = dat(12)         '回転数
                 txt_rpm2.Text = dat(12)         '回転数
                 txt_vf1.Text = dat(13)          '送り速度
                 txt_vf2.Text = dat(13)          '送り速度
                 cul_fez(14)                     '送り速度/個
-                txt_fz2.Text = txt_fz.Text()    '同じ値をセット
+                txt_fz2.Text = txt_fz.Text      '同じ値をセット
             Case 2
                 txt_rpm1.Text = dat(15)         '回転数
                 txt_rpm2.Text = dat(15)         '回転数
                 txt_vf1.Text = dat(16)          '送り速度
                 txt_vf2.Text = dat(16)          '送り速度
                 cul_fez(17)                     '送り速度/個
-                txt_fz2.Text = txt_fz.Text()    '同じ値をセット
+                txt_fz2.Text = txt_fz.Text      '同じ値をセット
             Case 3
                 txt_rpm1.Text = dat(18)         '回転数
                 txt_rpm2.Text = dat(18)         '回転数
                 txt_vf1.Text = dat(19)          '送り速度
                 txt_vf2.Text = dat(19)          '送り速度
                 cul_fez(20)                     '送り速度/個
-                txt_fz2.Text = txt_fz.Text()    '同じ値をセット
+                txt_fz2.Text = txt_fz.Text      '同じ値をセット
         End Select
         txt_kaisu1.Text = dat(7)                '加工回数
         txt_kaisu2.Text = dat(7)                '加工回数
